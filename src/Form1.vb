@@ -131,7 +131,7 @@ Public Class Form1
         ' Vamos exibir os items com um Foreach
         'vamos dar um cabeçalho a dados
         lbDados.Items.Clear()
-        lbDados.Items.Add("Id" & vbTab & "Nome" & vbTab & vbTab & "Curso")
+        lbDados.Items.Add("Id" & vbTab & "Nome" & vbTab & vbTab & "Duraçao")
 
         For Each curso As Curso In query
             lbDados.Items.Add(curso.CursoId.ToString + vbTab + curso.CursoNome + vbTab + vbTab + curso.CursoDuracao.ToString)
@@ -157,7 +157,7 @@ Public Class Form1
 
         ' Antes de filtrar vamos ITERAR sobre o estudante
         Dim query = From estudante As Estudante In estudantes
-                Where estudante.CursoId = cursoId.ToString
+                Where estudante.CursoId.ToString = cursoId.ToString
                 Select estudante
 
 
@@ -193,7 +193,7 @@ Public Class Form1
         ' do atributo que será selecionado e o outro que será sinalizáda após a clausula SELECT
 
         Dim query = (From curso As Curso In cursos
-                    Where curso.CursoId = cursoId
+                    Where curso.CursoId.ToString = cursoId
                     Order By curso.CursoNome
                     Select CursoNome = curso.CursoNome,
                CursoDuracao = curso.CursoDuracao)

@@ -97,6 +97,14 @@ Public Class FormTests
         Assert.Equal(before, Rows())
     End Sub
 
+    <Theory>
+    <InlineData("btnFiltrarAlunosPorCurso", "Id" & vbTab & "Nome" & vbTab & vbTab & "Idade" & vbTab & "Curso")>
+    <InlineData("btnFiltrarCursos", "Nome" & vbTab & vbTab & "Duraçao")>
+    Public Sub FilterWithAnIdThatIsNotANumberShowsOnlyTheHeader(button As String, header As String)
+        Press(button, "abc", "OK")
+        Assert.Equal({header}, Rows())
+    End Sub
+
     <Fact>
     Public Sub CombinarDadosListsEachStudentWithTheirCourseByName()
         Press("btnCombinarDados")
