@@ -146,7 +146,7 @@ Public Class Form1
 
         ' InputBox returns an empty string when the user presses Cancel or clears the box; "1" is
         ' the suggested value, and 800, 400 position the box on screen.
-        Dim cursoId As Object = InputBox("Informe o Id do Curso ", "Filtrar por Curso", "1", 800, 400)
+        Dim cursoId As String = InputBox("Informe o Id do Curso ", "Filtrar por Curso", "1", 800, 400)
 
         'Vamos verificar se o usuário digitou o Id do Curso para filtrar
         If String.IsNullOrEmpty(cursoId) Then
@@ -157,7 +157,7 @@ Public Class Form1
 
         ' Antes de filtrar vamos ITERAR sobre o estudante
         Dim query = From estudante As Estudante In estudantes
-                Where estudante.CursoId.ToString = cursoId.ToString
+                Where estudante.CursoId.ToString = cursoId
                 Select estudante
 
 
@@ -178,7 +178,7 @@ Public Class Form1
 
 
         ' Same prompt and cancel handling as the student filter.
-        Dim cursoId As Object = InputBox("Informe o Id do Curso ", "Filtrar por Curso", "1", 800, 400)
+        Dim cursoId As String = InputBox("Informe o Id do Curso ", "Filtrar por Curso", "1", 800, 400)
 
         'Vamos verificar se o usuário digitou o Id do Curso para filtrar
         If String.IsNullOrEmpty(cursoId) Then
@@ -243,7 +243,7 @@ Public Class Form1
         lbDados.Items.Add("Aluno" & vbTab & vbTab & vbTab & "Curso")
         ' OrderBy is a stable sort, so students with equal names keep their original list order.
         For Each word In query
-            lbDados.Items.Add(word.stu.EstudanteNome & vbTab & vbTab & word.cur.CursoNome.ToString)
+            lbDados.Items.Add(word.stu.EstudanteNome & vbTab & vbTab & word.cur.CursoNome)
         Next
     End Sub
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
