@@ -125,8 +125,8 @@ Public Class Form1
         Dim cursos As List(Of Curso) = GetCursos()
 
         'Iterando os cursos e Construir a query Linq
-        Dim query = From cour As Curso In cursos
-                Select cour
+        Dim query = From curso As Curso In cursos
+                Select curso
 
         ' Vamos exibir os items com um Foreach
         'vamos dar um cabeçalho a dados
@@ -233,17 +233,17 @@ Public Class Form1
                 Function(stu, cur) New With {
                     stu, cur
                 }).
-            Where(Function(aa) aa.stu.CursoId = aa.cur.CursoId).
-            Select(Function(aa) New With {
-                    aa.stu, aa.cur
+            Where(Function(par) par.stu.CursoId = par.cur.CursoId).
+            Select(Function(par) New With {
+                    par.stu, par.cur
                 }).
             OrderBy(Function(s) s.stu.EstudanteNome)
 
         lbDados.Items.Clear()
         lbDados.Items.Add("Aluno" & vbTab & vbTab & vbTab & "Curso")
         ' OrderBy is a stable sort, so students with equal names keep their original list order.
-        For Each word In query
-            lbDados.Items.Add(word.stu.EstudanteNome & vbTab & vbTab & word.cur.CursoNome)
+        For Each par In query
+            lbDados.Items.Add(par.stu.EstudanteNome & vbTab & vbTab & par.cur.CursoNome)
         Next
     End Sub
     Private Sub btnSair_Click(sender As Object, e As EventArgs) Handles btnSair.Click
